@@ -140,11 +140,11 @@ Partial Public Class FrontDesk_RoomTariff
             grdRoomSearch.RenderControl(htmlWrite)
             Response.Output.Write(stringWrite.ToString())
             Response.Flush()
-            Response.End()
         Catch ex As Exception
 
             _grenscript.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
+        Response.End()
     End Sub
 
     Public Overrides Sub VerifyRenderingInServerForm(ByVal control As Control)
