@@ -18,7 +18,8 @@ cp node_modules/jquery/dist/jquery.min.js src/Scripts/
 dotnet build src/App.vbproj
 
 for server in fastcgi nginx; do
-    [ -f .run/$server.pid ] && kill "$(cat .run/$server.pid)" 2>/dev/null && sleep 1 || true
+    pid=$(cat .run/$server.pid 2>/dev/null) || continue
+    kill "$pid" 2>/dev/null && while kill -0 "$pid" 2>/dev/null; do sleep 0.2; done
 done
 nohup fastcgi-mono-server4 /applications=/:"$PWD/src/" /socket=tcp:127.0.0.1:9000 > .run/fastcgi.log 2>&1 &
 echo $! > .run/fastcgi.pid
