@@ -14,6 +14,7 @@ export PGPASSWORD=roomtariff
 db() { psql -qtA -h 127.0.0.1 -U roomtariff -d roomtariff "$@"; }
 [ "$(db -c "SELECT to_regclass('hospital') IS NOT NULL")" = t ] || db -f src/App_Data/schema.sql
 
+[ -d node_modules/jquery ] || npm ci
 cp node_modules/jquery/dist/jquery.min.js src/Scripts/
 dotnet build src/App.vbproj
 
