@@ -11,6 +11,7 @@ Public Class RoomTariffTests
     Private Const PageUrl As String = "http://127.0.0.1:8080/FrontDesk/RoomTariff.aspx?Module=FrontDesk"
     Private Shared ReadOnly SiteFolder As String = FindSiteFolder()
     Private Shared ReadOnly WebConfig As XDocument = XDocument.Load(Path.Combine(SiteFolder, "web.config"))
+    Private Shared ReadOnly ConnectionString As String = WebConfig.Descendants("connectionStrings").Elements("add").Single().Attribute("connectionString").Value
     Private ReadOnly client As New HttpClient()
     Private ReadOnly fields As New Dictionary(Of String, String)
 
@@ -173,8 +174,7 @@ Public Class RoomTariffTests
     End Function
 
     Private Shared Sub Execute(sql As String, ParamArray values() As Object)
-        Dim connectionString As String = WebConfig.Descendants("connectionStrings").Elements("add").Single().Attribute("connectionString").Value
-        Using connection As New NpgsqlConnection(connectionString), command As New NpgsqlCommand(sql, connection)
+        Using connection As New NpgsqlConnection(ConnectionString), command As New NpgsqlCommand(sql, connection)
             For i As Integer = 0 To values.Length - 1
                 command.Parameters.AddWithValue("p" & i, values(i))
             Next
