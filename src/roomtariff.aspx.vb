@@ -137,12 +137,21 @@ Partial Public Class FrontDesk_RoomTariff
             Dim htmlWrite As New HtmlTextWriter(stringWrite)
             grdRoomSearch.AllowPaging = False
             RoomTariffSearch()
+            If grdRoomSearch.DataSource Is Nothing Then
+                Response.ClearHeaders()
+                grdRoomSearch.AllowPaging = True
+                Exit Sub
+            End If
             grdRoomSearch.RenderControl(htmlWrite)
             Response.Output.Write(stringWrite.ToString())
             Response.Flush()
         Catch ex As Exception
 
+            Response.ClearHeaders()
+            grdRoomSearch.AllowPaging = True
             _grenscript.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _grenscript.RunScript(Me, "ShowError('Warning','Failed to export rooms');", False)
+            Exit Sub
         End Try
         Response.End()
     End Sub
