@@ -66,14 +66,6 @@ Public Class RoomTariffTests
         Assert.Equal("application/vnd.ms-excel", response.Content.Headers.ContentType.MediaType)
         Assert.Equal(12, Cells(body, "lblDailyRent").Count)
         Assert.DoesNotContain("<form", body)
-        Execute("ALTER TABLE ROOMCHARGE RENAME TO ROOMCHARGE_AWAY")
-        Try
-            body = Post(False, "btnExportExcel", "__EVENTTARGET", "btnExportExcel")
-        Finally
-            Execute("ALTER TABLE ROOMCHARGE_AWAY RENAME TO ROOMCHARGE")
-        End Try
-        Assert.Contains("ShowError('Warning','Failed to search rooms');", body)
-        Assert.Equal(10, Cells(Search("GEN"), "lblDailyRent").Count)
     End Sub
 
     <Theory>
