@@ -49,7 +49,7 @@ Partial Public Class FrontDesk_RoomTariff
         '****************************search conditions starts*********************************
         Dim dtRoomTariff As DataTable = New DataTable()
         Dim bllSetting As SettingsBLL = New SettingsBLL()
-        Dim intPageIndex As Integer
+        Dim intPageSize As Integer
         Try
             If cmbRoomCatType.Value.Trim.Length > 0 Then
                 sFilterSearch += " AND   ROOMTYPE.RC_CODE = '" & cmbRoomCatType.Value.Trim.Replace("'", "''") & "' "
@@ -61,7 +61,6 @@ Partial Public Class FrontDesk_RoomTariff
                 sFilterSearch = sFilterSearch.Substring(0, sFilterSearch.Length - 3)
             End If
 
-            Dim dc As New DataColumn()
             dtRoomTariff = bllSetting.GetRoomRate(sFilterSearch)
             If IsNothing(dtRoomTariff) Then
                 grdRoomSearch.DataSource = Nothing
@@ -77,9 +76,9 @@ Partial Public Class FrontDesk_RoomTariff
                     _grenscript.RunScript(Me, "$('#SearchListDiv').hide();", True)
                     _grenscript.RunScript(Me, "ShowError('Warning','No rooms found in given criteria');", False)
                 Else
-                    intPageIndex = CInt(Val(hidHeight.Value))
+                    intPageSize = CInt(Val(hidHeight.Value))
                     If Val(hidHeight.Value) > 1 Then
-                        grdRoomSearch.PageSize = CInt(Val(hidHeight.Value))
+                        grdRoomSearch.PageSize = intPageSize
                     End If
                     grdRoomSearch.DataSource = dtRoomTariff
                     grdRoomSearch.DataBind()
