@@ -101,11 +101,10 @@ Partial Public Class FrontDesk_RoomTariff
         If Not IsPostBack Then
             cmbRoomCatType.Focus()
             Dim bllSetting As SettingsBLL = New SettingsBLL
-            Dim hdto As HospitalDto = New HospitalDto()
             Dim hospitalBll As Cylaza.Mediware.CAS.Domain.HospitalBLL = New HospitalBLL
             Dim cri As New Cylaza.Mediware.CAS.Core.Criteria
-            hdto = hospitalBll.Retrieve(cri)(0)
-            hiddecimalcount.Value = CStr(Convert.ToDecimal(hdto.HospitalDecimal))
+            Dim hdto As HospitalDto = hospitalBll.Retrieve(cri)(0)
+            hiddecimalcount.Value = CStr(hdto.HospitalDecimal)
             Dim item1 As New ListItem("--Select--", "")
             dtRoomCat = bllSetting.GetRoomCategory()
             cmbRoomCatType.DataSource = dtRoomCat
